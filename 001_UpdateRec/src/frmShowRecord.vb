@@ -1,0 +1,3 @@
+Public Class frmShowRecord
+
+End Class
