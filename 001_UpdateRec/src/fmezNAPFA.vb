@@ -654,7 +654,7 @@ Public Class fmezNAPFA
                     excelApp.Workbooks.Close
                     excelApp.DisplayAlerts = True
                     excelApp.Quit
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
+                    releaseObject(excelApp)
                     MessageBox.Show(Me, "Report generated and saved at desktop as " & ReportName, "Generate Report", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Catch ex As Exception
                     MessageBox.Show(Me, "Problem generating report file", "System Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
