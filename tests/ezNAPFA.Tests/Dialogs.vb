@@ -2,7 +2,7 @@ Imports System.Reflection
 
 ' Answers the modal dialogs that a job opens, from the test's own thread, as a user would:
 ' each message box, input box and folder dialog is noted as "title: text" and closed with OK,
-' or with Cancel while Cancel is set.
+' or with Cancel, where it has one, while Cancel is set.
 Friend Class Dialogs
     Implements IDisposable
 
@@ -22,7 +22,9 @@ Friend Class Dialogs
             For Each box In Controls(dialog).OfType(Of TextBox)()
                 box.Text = Input
             Next
-            Controls(dialog).OfType(Of Button)().First(Function(b) b.Text = If(Cancel, "Cancel", "OK")).PerformClick()
+            Dim buttons = Controls(dialog).OfType(Of Button)().ToList()
+            Dim answer = If(buttons.FirstOrDefault(Function(b) Cancel AndAlso b.Text = "Cancel"), buttons.First(Function(b) b.Text = "OK"))
+            answer.PerformClick()
         Next
     End Sub
 

@@ -3,9 +3,16 @@ Imports UpdateRec.ServiceReference1
 
 <Assembly: CollectionBehavior(CollectionBehavior.CollectionPerAssembly)>
 
-' What the tests share: the program's folder (the test's own), the service stand-in started in
-' this process for each test, and the main screen, opened directly as it lies behind the licence check.
+' What the tests share: the program's folder (the test's own), the service stand-in started once
+' in this process, and the main screen, opened directly as it lies behind the licence check.
 Friend Module Harness
+    Private host As ServiceModel.ServiceHost
+
+    Public Function Server() As Service1Client
+        If host Is Nothing Then host = Service.Service1.Start()
+        Return New Service1Client()
+    End Function
+
     Public Function Beside(name As String) As String
         Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name)
     End Function
