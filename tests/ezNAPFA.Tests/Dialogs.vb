@@ -2,7 +2,8 @@ Imports System.Reflection
 
 ' Answers the modal dialogs that a job opens, from the test's own thread, as a user would:
 ' each message box, input box and folder dialog is noted as "title: text" and closed with OK,
-' or with Cancel, where it has one, while Cancel is set.
+' or with Cancel, where it has one, while Cancel is set. Mono's finalizer of a closed dialog lays
+' out its owner on the finalizer thread and fails there, so answered dialogs are not finalized.
 Friend Class Dialogs
     Implements IDisposable
 
@@ -25,6 +26,7 @@ Friend Class Dialogs
             Dim buttons = Controls(dialog).OfType(Of Button)().ToList()
             Dim answer = If(buttons.FirstOrDefault(Function(b) Cancel AndAlso b.Text = "Cancel"), buttons.First(Function(b) b.Text = "OK"))
             answer.PerformClick()
+            GC.SuppressFinalize(dialog)
         Next
     End Sub
 

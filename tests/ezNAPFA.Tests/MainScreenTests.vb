@@ -7,7 +7,7 @@ Public Class MainScreenTests
     Public Sub ShowsBuildNumberWithSchoolCode()
         Dim form = OpenMainScreen()
         Assert.Equal("Build No. " & Assembly.GetEntryAssembly().GetName().Version.ToString() & ".S123", form.lbBuild.Text)
-        form.Hide()
+        form.Dispose()
     End Sub
 
     <Fact>
@@ -18,6 +18,6 @@ Public Class MainScreenTests
         Assert.StartsWith("Delete Data In Server", form.RTBInstruction.Text)
         Assert.Contains("This action is irrecoverable.", form.RTBInstruction.Text)
         Assert.Equal(Color.DarkGoldenrod, form.RTBInstruction.BackColor)
-        form.Hide()
+        form.Dispose()
     End Sub
 End Class

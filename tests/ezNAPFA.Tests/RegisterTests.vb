@@ -16,7 +16,7 @@ Public Class RegisterTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         dialogs.Dispose()
-        form.Hide()
+        form.Dispose()
     End Sub
 
     Private Sub Key(code As String)

@@ -13,7 +13,7 @@ Public Class ReportTests
             "p4b.csv", Header & "3,Ali bin Abu,S003,P4B,M,01/01/2006,P,25,170,30,8,11.2,1015,14/3/2016,*END*" & vbCrLf)
         Using dialogs As New Dialogs()
             form.bnGenerate.PerformClick()
-            form.Hide()
+            form.Dispose()
             Dim message = dialogs.Seen.Last()
             Assert.StartsWith("Generate Report: Report generated and saved at desktop as Report - ", message)
             Dim report = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), message.Substring(message.IndexOf("Report - ")))

@@ -18,7 +18,7 @@ Public Class ServerJobTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         dialogs.Dispose()
-        form.Hide()
+        form.Dispose()
     End Sub
 
     Private Function Codes() As String()
