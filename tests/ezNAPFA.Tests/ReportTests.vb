@@ -6,7 +6,8 @@ Public Class ReportTests
 
     <Fact>
     Public Sub ReportFillsDataSheetFromEveryResultFile()
-        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
+        Dim desktop = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
+        Directory.CreateDirectory(desktop)
         Dim form = OpenMainScreen()
         form.fbd.SelectedPath = NewFolder(
             "p4a.csv", Header & "1,""Tan, Ah Kow"",S001,P4A,M,14/03/2006,P,30,180,35,10,10.5,0930,14/3/2016,*END*" & vbCrLf,
@@ -16,7 +17,7 @@ Public Class ReportTests
             form.Dispose()
             Dim message = dialogs.Seen.Last()
             Assert.StartsWith("Generate Report: Report generated and saved at desktop as Report - ", message)
-            Dim report = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), message.Substring(message.IndexOf("Report - ")))
+            Dim report = Path.Combine(desktop, message.Substring(message.IndexOf("Report - ")))
             Using book As New XLWorkbook(report)
                 Dim sheet = book.Worksheet("Data")
                 Assert.Equal({1.0, 3.0}, {5, 6}.Select(Function(r) sheet.Cell(r, 1).GetDouble()).OrderBy(Function(n) n))
