@@ -420,54 +420,55 @@ Public Class fmezNAPFA
                     Try
 
                         Dim outputPath As String = folder & csvFile.Name
-                        Dim sw As StreamWriter = File.CreateText(outputPath)
-                        For uu = 0 To headerIdx 'write header to csv file
-                            sw.WriteLine(localList(uu).replace("""", ""))
-                        Next
+                        Using sw As StreamWriter = File.CreateText(outputPath)
+                            For uu = 0 To headerIdx 'write header to csv file
+                                sw.WriteLine(localList(uu).replace("""", ""))
+                            Next
 
-                        'This for loop will write the results out to the csv file
-                        For k = 0 To countStu - 1
-                            Dim studentfound As Boolean = False
-                            Dim kindex As Integer
-                            For r = 0 To (students.Count - 1)
-                                If fileStudents(k).studentcode = students(r).studentcode Then
-                                    studentfound = True
-                                    kindex = r
-                                    Exit For
+                            'This for loop will write the results out to the csv file
+                            For k = 0 To countStu - 1
+                                Dim studentfound As Boolean = False
+                                Dim kindex As Integer
+                                For r = 0 To (students.Count - 1)
+                                    If fileStudents(k).studentcode = students(r).studentcode Then
+                                        studentfound = True
+                                        kindex = r
+                                        Exit For
+                                    End If
+                                Next
+                                If studentfound = True Then
+                                    'write out to exportfile
+                                    Dim pfcode As String
+                                    pfcode = ""
+                                    If students(kindex).NR_Rep = "0" Then
+                                        students(kindex).NR_Rep = ""
+                                    End If
+                                    students(kindex).NR_Rep = students(kindex).NR_Rep.Replace("-", "")
+                                    students(kindex).NR_Rep = students(kindex).NR_Rep.Replace(":", "")
+                                    students(kindex).SU_Rep = students(kindex).SU_Rep.Replace("-", "")
+                                    students(kindex).BJ_Rep = students(kindex).BJ_Rep.Replace("-", "")
+                                    students(kindex).SR_Rep = students(kindex).SR_Rep.Replace("-", "")
+                                    students(kindex).PU_Rep = students(kindex).PU_Rep.Replace("-", "")
+                                    students(kindex).ShuR_Rep = students(kindex).ShuR_Rep.Replace("-", "")
+                                    If students(kindex).NR_Rep.Length > 0 Then
+                                        pfcode = students(kindex).NR_Rep.Substring(0, 4)
+                                    End If
+                                    If fileStudents(k).StudentName.Contains(",") Then
+                                        sw.WriteLine(CStr(fileStudents(k).RegNo & ",""" & fileStudents(k).StudentName & """," & fileStudents(k).studentcode & "," & fileStudents(k).ClassName & "," & fileStudents(k).Gender) & "," & students2export(k) & ",P," & students(kindex).SU_Rep & "," & students(kindex).BJ_Rep & "," & students(kindex).SR_Rep & "," & students(kindex).PU_Rep & "," & students(kindex).ShuR_Rep & "," & pfcode & "," & testDate & ",*END*")
+                                    Else
+                                        sw.WriteLine(CStr(fileStudents(k).RegNo & "," & fileStudents(k).StudentName & "," & fileStudents(k).studentcode & "," & fileStudents(k).ClassName & "," & fileStudents(k).Gender) & "," & students2export(k) & ",P," & students(kindex).SU_Rep & "," & students(kindex).BJ_Rep & "," & students(kindex).SR_Rep & "," & students(kindex).PU_Rep & "," & students(kindex).ShuR_Rep & "," & pfcode & "," & testDate & ",*END*")
+                                    End If
+                                Else
+                                    If fileStudents(k).StudentName.Contains(",") Then
+                                        sw.WriteLine(CStr(fileStudents(k).RegNo & ",""" & fileStudents(k).StudentName & """," & fileStudents(k).studentcode & "," & fileStudents(k).ClassName & "," & fileStudents(k).Gender) & "," & students2export(k) & ",A,,,,,,,,*END*")
+                                    Else
+                                        sw.WriteLine(CStr(fileStudents(k).RegNo & "," & fileStudents(k).StudentName & "," & fileStudents(k).studentcode & "," & fileStudents(k).ClassName & "," & fileStudents(k).Gender) & "," & students2export(k) & ",A,,,,,,,,*END*")
+                                    End If
                                 End If
                             Next
-                            If studentfound = True Then
-                                'write out to exportfile
-                                Dim pfcode As String
-                                pfcode = ""
-                                If students(kindex).NR_Rep = "0" Then
-                                    students(kindex).NR_Rep = ""
-                                End If
-                                students(kindex).NR_Rep = students(kindex).NR_Rep.Replace("-", "")
-                                students(kindex).NR_Rep = students(kindex).NR_Rep.Replace(":", "")
-                                students(kindex).SU_Rep = students(kindex).SU_Rep.Replace("-", "")
-                                students(kindex).BJ_Rep = students(kindex).BJ_Rep.Replace("-", "")
-                                students(kindex).SR_Rep = students(kindex).SR_Rep.Replace("-", "")
-                                students(kindex).PU_Rep = students(kindex).PU_Rep.Replace("-", "")
-                                students(kindex).ShuR_Rep = students(kindex).ShuR_Rep.Replace("-", "")
-                                If students(kindex).NR_Rep.Length > 0 Then
-                                    pfcode = students(kindex).NR_Rep.Substring(0, 4)
-                                End If
-                                If fileStudents(k).StudentName.Contains(",") Then
-                                    sw.WriteLine(CStr(fileStudents(k).RegNo & ",""" & fileStudents(k).StudentName & """," & fileStudents(k).studentcode & "," & fileStudents(k).ClassName & "," & fileStudents(k).Gender) & "," & students2export(k) & ",P," & students(kindex).SU_Rep & "," & students(kindex).BJ_Rep & "," & students(kindex).SR_Rep & "," & students(kindex).PU_Rep & "," & students(kindex).ShuR_Rep & "," & pfcode & "," & testDate & ",*END*")
-                                Else
-                                    sw.WriteLine(CStr(fileStudents(k).RegNo & "," & fileStudents(k).StudentName & "," & fileStudents(k).studentcode & "," & fileStudents(k).ClassName & "," & fileStudents(k).Gender) & "," & students2export(k) & ",P," & students(kindex).SU_Rep & "," & students(kindex).BJ_Rep & "," & students(kindex).SR_Rep & "," & students(kindex).PU_Rep & "," & students(kindex).ShuR_Rep & "," & pfcode & "," & testDate & ",*END*")
-                                End If
-                            Else
-                                If fileStudents(k).StudentName.Contains(",") Then
-                                    sw.WriteLine(CStr(fileStudents(k).RegNo & ",""" & fileStudents(k).StudentName & """," & fileStudents(k).studentcode & "," & fileStudents(k).ClassName & "," & fileStudents(k).Gender) & "," & students2export(k) & ",A,,,,,,,,*END*")
-                                Else
-                                    sw.WriteLine(CStr(fileStudents(k).RegNo & "," & fileStudents(k).StudentName & "," & fileStudents(k).studentcode & "," & fileStudents(k).ClassName & "," & fileStudents(k).Gender) & "," & students2export(k) & ",A,,,,,,,,*END*")
-                                End If
-                            End If
-                        Next
-                        sw.Flush()
-                        sw.Close()
+                            sw.Flush()
+                            sw.Close()
+                        End Using
 
                     Catch ex As Exception
                         MessageBox.Show(Me, "The application failed to save the test date", "Save Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -586,6 +587,7 @@ Public Class fmezNAPFA
                         students(count - 1) = student
                     Next
                     ReDim Preserve students(count - 1)
+                    localList.Clear()
                 Else
                     Exit For
                 End If
@@ -657,6 +659,11 @@ Public Class fmezNAPFA
                     releaseObject(excelApp)
                     MessageBox.Show(Me, "Report generated and saved at desktop as " & ReportName, "Generate Report", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Catch ex As Exception
+                    If excelApp IsNot Nothing Then
+                        excelApp.DisplayAlerts = False
+                        excelApp.Quit
+                        releaseObject(excelApp)
+                    End If
                     MessageBox.Show(Me, "Problem generating report file", "System Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     lblloading.Visible = False
                     Me.Cursor = Cursors.Arrow
