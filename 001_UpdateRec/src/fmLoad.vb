@@ -59,7 +59,7 @@ Public Class fmLoad
         Dim isActivated As Boolean = strResult IsNot Nothing AndAlso CBool(strResult.Split("|")(0))
         If isActivated = True Then
 
-            fmezNAPFA.IDidx = CInt(strResult.Split("|")(1))
+            fmezNAPFA.activationID = CInt(strResult.Split("|")(1))
             Me.Hide()
             fmezNAPFA.Show()
 

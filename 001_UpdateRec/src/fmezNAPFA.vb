@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Security.Cryptography
 Imports System.Text
 Public Class fmezNAPFA
-    Public IDidx As Integer = -1
+    Public activationID As Integer = -1
     Public schoolCode, dataDir As String
 
     Public Shared Function Decrypt(ByVal cipherText As String, ByVal passPhrase As String, ByVal saltValue As String, ByVal hashAlgorithm As String, ByVal passwordIterations As Integer, ByVal initVector As String, ByVal keySize As Integer) As String
@@ -207,7 +207,7 @@ Public Class fmezNAPFA
                                 Else
                                     gender = "FEMALE"
                                 End If
-                                student.ActivationID = IDidx
+                                student.ActivationID = activationID
                                 Console.WriteLine(StudentList(1))
                                 student.StudentName = StudentList(1)
                                 student.RegNo = CLng(StudentList(0))
@@ -291,8 +291,8 @@ Public Class fmezNAPFA
             Dim InitVector As String = "IV_PLACEHOLDER16"
             Dim KeySize As Integer = 256
             Dim ws As New ServiceReference1.Service1Client
-            Dim kerning As String = Encrypt("avaBegin|delete|" + fmLoad.ID + "|avaEnd", Passphrase, SaltValue, HashAlgo, PasswordIterations, InitVector, KeySize)
-            If ws.EasyPFT_mjleague(kerning) = True Then
+            Dim deleteRequest As String = Encrypt("avaBegin|delete|" + fmLoad.ID + "|avaEnd", Passphrase, SaltValue, HashAlgo, PasswordIterations, InitVector, KeySize)
+            If ws.EasyPFT_mjleague(deleteRequest) = True Then
                 MessageBox.Show(Me, "Data deleted", "Server:", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 MessageBox.Show(Me, "An error has occurred during the deletion, please try again", "Delete Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -301,7 +301,7 @@ Public Class fmezNAPFA
         lblloading.Visible = False
     End Sub
 
-    Private Function saveTestDate(ByVal pathStr As String) As String
+    Private Function readTestDate(ByVal pathStr As String) As String
         If IO.File.Exists(pathStr & "\testdate.txt") Then
             Dim strDate As String
             Using sr As StreamReader = New StreamReader(pathStr & "\testdate.txt")
@@ -325,15 +325,15 @@ Public Class fmezNAPFA
         If students.Count = 0 Then
             MessageBox.Show(Me, "There is no data available for download", "Download Failed", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
-            MsgBox("Downloaded " & CStr(students.Count) & " students", MsgBoxStyle.Information, "Downloaded")
+            MsgBox("Downloaded " & students.Count & " students", MsgBoxStyle.Information, "Downloaded")
         End If
         If fbd.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim DirInfo As New DirectoryInfo(fbd.SelectedPath)
             Dim folder As String = String.Format("{0}\{1}\", fbd.SelectedPath, today)
             If Not System.IO.Directory.Exists(fbd.SelectedPath & "\" & today) Then
-                Dim di As System.IO.DirectoryInfo = System.IO.Directory.CreateDirectory(folder)
+                System.IO.Directory.CreateDirectory(folder)
             End If
-            Dim testDate As String = saveTestDate(fbd.SelectedPath)
+            Dim testDate As String = readTestDate(fbd.SelectedPath)
             If testDate = String.Empty Then
                 MessageBox.Show(Me, "Test date not found in this folder", "Download Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
@@ -342,7 +342,7 @@ Public Class fmezNAPFA
             Date.TryParse(testDate, dtDate)
             For Each csvFile As FileInfo In DirInfo.GetFiles()
                 Dim localList As ArrayList = New ArrayList
-                Dim students2export As ArrayList = New ArrayList
+                Dim birthDates As ArrayList = New ArrayList
                 Dim line As String
                 Dim i As Integer
                 Dim headerIdx As Integer
@@ -402,8 +402,8 @@ Public Class fmezNAPFA
                         Else
                             age = DateDiff(DateInterval.Year, dob, dtDate)
                         End If
-                        students2export.Add(StudentList(5))
-                        student.ActivationID = IDidx
+                        birthDates.Add(StudentList(5))
+                        student.ActivationID = activationID
                         student.StudentName = StudentList(1)
                         student.RegNo = CLng(StudentList(0))
                         student.studentcode = StudentList(2)
@@ -438,8 +438,8 @@ Public Class fmezNAPFA
                                 Next
                                 If studentfound = True Then
                                     'write out to exportfile
-                                    Dim pfcode As String
-                                    pfcode = ""
+                                    Dim runTime As String
+                                    runTime = ""
                                     If students(kindex).NR_Rep = "0" Then
                                         students(kindex).NR_Rep = ""
                                     End If
@@ -451,18 +451,18 @@ Public Class fmezNAPFA
                                     students(kindex).PU_Rep = students(kindex).PU_Rep.Replace("-", "")
                                     students(kindex).ShuR_Rep = students(kindex).ShuR_Rep.Replace("-", "")
                                     If students(kindex).NR_Rep.Length > 0 Then
-                                        pfcode = students(kindex).NR_Rep.Substring(0, 4)
+                                        runTime = students(kindex).NR_Rep.Substring(0, 4)
                                     End If
                                     If fileStudents(k).StudentName.Contains(",") Then
-                                        sw.WriteLine(CStr(fileStudents(k).RegNo & ",""" & fileStudents(k).StudentName & """," & fileStudents(k).studentcode & "," & fileStudents(k).ClassName & "," & fileStudents(k).Gender) & "," & students2export(k) & ",P," & students(kindex).SU_Rep & "," & students(kindex).BJ_Rep & "," & students(kindex).SR_Rep & "," & students(kindex).PU_Rep & "," & students(kindex).ShuR_Rep & "," & pfcode & "," & testDate & ",*END*")
+                                        sw.WriteLine(fileStudents(k).RegNo & ",""" & fileStudents(k).StudentName & """," & fileStudents(k).studentcode & "," & fileStudents(k).ClassName & "," & fileStudents(k).Gender & "," & birthDates(k) & ",P," & students(kindex).SU_Rep & "," & students(kindex).BJ_Rep & "," & students(kindex).SR_Rep & "," & students(kindex).PU_Rep & "," & students(kindex).ShuR_Rep & "," & runTime & "," & testDate & ",*END*")
                                     Else
-                                        sw.WriteLine(CStr(fileStudents(k).RegNo & "," & fileStudents(k).StudentName & "," & fileStudents(k).studentcode & "," & fileStudents(k).ClassName & "," & fileStudents(k).Gender) & "," & students2export(k) & ",P," & students(kindex).SU_Rep & "," & students(kindex).BJ_Rep & "," & students(kindex).SR_Rep & "," & students(kindex).PU_Rep & "," & students(kindex).ShuR_Rep & "," & pfcode & "," & testDate & ",*END*")
+                                        sw.WriteLine(fileStudents(k).RegNo & "," & fileStudents(k).StudentName & "," & fileStudents(k).studentcode & "," & fileStudents(k).ClassName & "," & fileStudents(k).Gender & "," & birthDates(k) & ",P," & students(kindex).SU_Rep & "," & students(kindex).BJ_Rep & "," & students(kindex).SR_Rep & "," & students(kindex).PU_Rep & "," & students(kindex).ShuR_Rep & "," & runTime & "," & testDate & ",*END*")
                                     End If
                                 Else
                                     If fileStudents(k).StudentName.Contains(",") Then
-                                        sw.WriteLine(CStr(fileStudents(k).RegNo & ",""" & fileStudents(k).StudentName & """," & fileStudents(k).studentcode & "," & fileStudents(k).ClassName & "," & fileStudents(k).Gender) & "," & students2export(k) & ",A,,,,,,,,*END*")
+                                        sw.WriteLine(fileStudents(k).RegNo & ",""" & fileStudents(k).StudentName & """," & fileStudents(k).studentcode & "," & fileStudents(k).ClassName & "," & fileStudents(k).Gender & "," & birthDates(k) & ",A,,,,,,,,*END*")
                                     Else
-                                        sw.WriteLine(CStr(fileStudents(k).RegNo & "," & fileStudents(k).StudentName & "," & fileStudents(k).studentcode & "," & fileStudents(k).ClassName & "," & fileStudents(k).Gender) & "," & students2export(k) & ",A,,,,,,,,*END*")
+                                        sw.WriteLine(fileStudents(k).RegNo & "," & fileStudents(k).StudentName & "," & fileStudents(k).studentcode & "," & fileStudents(k).ClassName & "," & fileStudents(k).Gender & "," & birthDates(k) & ",A,,,,,,,,*END*")
                                     End If
                                 End If
                             Next
@@ -554,7 +554,7 @@ Public Class fmezNAPFA
                             age = DateDiff(DateInterval.Year, dob, testDate)
                         End If
 
-                        student.ActivationID = IDidx
+                        student.ActivationID = activationID
                         student.StudentName = StudentList(1)
                         student.RegNo = CLng(StudentList(0))
                         student.studentcode = StudentList(2)
@@ -731,7 +731,7 @@ Public Class fmezNAPFA
                             End If
                             Dim rfid_carrier As ServiceReference1.rfid_carriers
                             rfid_carrier = New ServiceReference1.rfid_carriers
-                            rfid_carrier.ActivationID = IDidx
+                            rfid_carrier.ActivationID = activationID
                             rfid_carrier.studentcode = StudentList(2)
                             If StudentList(12) <> "" Then
                                 If StudentList(12) = "0" Then

@@ -133,9 +133,9 @@ Public Class Form1
 
     Private Sub WriteCode(ByVal strCode As String)
         Try
-            Dim sr As New StreamWriter(Application.StartupPath + "\SchoolCode.txt", False)
-            sr.WriteLine(strCode)
-            sr.Close()
+            Dim sw As New StreamWriter(Application.StartupPath + "\SchoolCode.txt", False)
+            sw.WriteLine(strCode)
+            sw.Close()
         Catch ex As Exception
             MsgBox("You do not have the necessary permission to perform this operation" + vbNewLine + "Please make sure you have write permission to the installed folder", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Register")
             End
