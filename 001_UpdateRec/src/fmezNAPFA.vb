@@ -613,7 +613,7 @@ Public Class fmezNAPFA
                     Else
                         modelTemp = "FALSE"
                     End If
-                    '***************** EDIT THE TAEMPLATE *****************
+                    '***************** EDIT THE TEMPLATE *****************
 
                     excelApp = CreateObject("Excel.Application")
                     excelApp.Workbooks.Open(SavedPath)

@@ -41,7 +41,7 @@ Public Class Form1
 
             Dim ms As New MemoryStream
 
-            'memoryStream -> DESCrysto -> stream
+            'memoryStream -> DESCrypto -> stream
             Dim cs As New CryptoStream(ms, des.CreateEncryptor(byKey, IV), CryptoStreamMode.Write)
 
             'write text to crypto stream.
